@@ -152,7 +152,6 @@ Public Class frmInvert
             Dim sr1 As New StreamReader(fs1)
             Do
                 If sr1.ReadLine = "$" Then
-                    WordCounter = WordCounter + 1
                     r = EntfDeSe.NewRow
                     r.Item(0) = sr1.ReadLine
                     r.Item(1) = sr1.ReadLine

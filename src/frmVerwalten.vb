@@ -188,8 +188,9 @@ Public Class frmVerwalten
         grdTabelle.Select(I)
         ' Setting CurrentRowIndex raises CurrentCellChanged, which overwrites this box with the
         ' full row value. The typed prefix is therefore put back from StelleCursor and the caret
-        ' moved to its end.
-        grdTabelle.CurrentRowIndex = I
+        ' moved to its end. Mono's DataGrid raises it even for the row already current, so it is
+        ' set only when the row changes.
+        If grdTabelle.CurrentRowIndex <> I Then grdTabelle.CurrentRowIndex = I
         txtSprache_1.Text = StelleCursor
         txtSprache_1.SelectionStart = Len(txtSprache_1.Text)
         txtStichw_1.Text = grdTabelle(I, 1)

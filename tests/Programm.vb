@@ -33,7 +33,7 @@ Module Programm
 
     ''' <summary>Startet das Programm und gibt den Testhinweis zurück, der zuerst erscheint.</summary>
     Public Function Starten() As frmAdvertise
-        If Ordner Is Nothing OrElse Environment.CurrentDirectory <> Ordner Then Vorbereiten()
+        If Ordner Is Nothing Then Vorbereiten()
         UiThread = New Thread(Sub() My.MyApplication.Main(New String() {}))
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.IsBackground = True
@@ -52,19 +52,21 @@ Module Programm
         Return Warten(Of frmHaupt)()
     End Function
 
-    ''' <summary>Wartet, bis das Programm sich beendet hat, und räumt den Ordner ab.</summary>
+    ''' <summary>Wartet, bis das Programm sich beendet hat.</summary>
     Public Function Beendet() As Boolean
         Beendet = UiThread.Join(20000)
     End Function
 
     Public Sub Aufraeumen()
-        For Each f As Form In Offene_Fenster()
+        Dim Ende As Date = Now.AddSeconds(20)
+        Do While UiThread IsNot Nothing AndAlso UiThread.IsAlive AndAlso Now < Ende
             Try
+                Dim f As Form = Offene_Fenster().Last()
                 f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
             Catch
             End Try
-        Next
-        If UiThread IsNot Nothing Then UiThread.Join(20000)
+            Thread.Sleep(100)
+        Loop
         UiThread = Nothing
         Environment.CurrentDirectory = Path.GetTempPath()
         Try
@@ -90,14 +92,16 @@ Module Programm
             Dim Fenster As List(Of Form) = Offene_Fenster()
             If Fenster.Count > 0 AndAlso TypeOf Fenster(Fenster.Count - 1) Is T Then
                 Dim f As T = DirectCast(Fenster(Fenster.Count - 1), T)
-                If f.IsHandleCreated AndAlso Lesen(Function() f.Visible) Then
-                    Lesen(Function() 0)
-                    Return f
-                End If
+                If Angezeigt(f) Then Return f
             End If
             Thread.Sleep(50)
         Loop
         Throw New TimeoutException("Kein Fenster " & GetType(T).Name & " erschienen")
+    End Function
+
+    ''' <summary>Sichtbar und mit Load fertig: Monos Form merkt sich, ob Shown schon kam.</summary>
+    Private Function Angezeigt(ByVal f As Form) As Boolean
+        Return f.IsHandleCreated AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
     ''' <summary>Wartet auf eine MsgBox, gibt ihren Text zurück und klickt die genannte Schaltfläche.</summary>
@@ -107,7 +111,7 @@ Module Programm
             Dim Fenster As List(Of Form) = Offene_Fenster()
             If Fenster.Count > 0 AndAlso Fenster(Fenster.Count - 1).GetType().Name = "MessageBoxForm" Then
                 Dim f As Form = Fenster(Fenster.Count - 1)
-                If f.IsHandleCreated AndAlso Lesen(Function() f.Visible) Then
+                If Angezeigt(f) Then
                     Dim Text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim Knopf As Button = Lesen(Function() f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = Schaltflaeche))
                     Klicken(Knopf)
