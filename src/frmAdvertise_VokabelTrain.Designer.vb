@@ -40,7 +40,7 @@ Partial Class frmAdvertise_VokabelTrain
         Me.lblAnzVokTr.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAnzVokTr.Location = New System.Drawing.Point(8, 48)
         Me.lblAnzVokTr.Name = "lblAnzVokTr"
-        Me.lblAnzVokTr.Size = New System.Drawing.Size(64, 16)
+        Me.lblAnzVokTr.Size = New System.Drawing.Size(64, 24)
         Me.lblAnzVokTr.TabIndex = 1
         Me.lblAnzVokTr.Text = "10"
         '

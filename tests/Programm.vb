@@ -115,6 +115,10 @@ Module Programm
                     Dim Text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim Knopf As Button = Lesen(Function() f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = Schaltflaeche))
                     Klicken(Knopf)
+                    Do While Offene_Fenster().Contains(f)
+                        Thread.Sleep(20)
+                    Loop
+                    Lesen(Function() 0)
                     Return Text
                 End If
             End If
