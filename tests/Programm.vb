@@ -146,20 +146,22 @@ Module Programm
     Private Sub Ausloesen(ByVal c As Control, ByVal Aktion As MethodInvoker)
         Dim Anzahl As Integer = Offene_Fenster().Count
         Dim Ergebnis As IAsyncResult = c.BeginInvoke(Aktion)
+        Dim Ende As Date = Now.AddSeconds(20)
         Do Until Ergebnis.IsCompleted OrElse Offene_Fenster().Count > Anzahl
+            If Now > Ende Then Throw New TimeoutException("Das Programm antwortet nicht")
             Thread.Sleep(20)
         Loop
     End Sub
 
     Public Sub Ausfuehren(ByVal Aktion As Action)
-        Erstes_Fenster().Invoke(Aktion)
+        Oberstes_Fenster().Invoke(Aktion)
     End Sub
 
     Public Function Lesen(Of T)(ByVal Wert As Func(Of T)) As T
-        Return DirectCast(Erstes_Fenster().Invoke(Wert), T)
+        Return DirectCast(Oberstes_Fenster().Invoke(Wert), T)
     End Function
 
-    Private Function Erstes_Fenster() As Form
+    Private Function Oberstes_Fenster() As Form
         Return Offene_Fenster().Last(Function(f) f.IsHandleCreated AndAlso Not f.IsDisposed)
     End Function
 
