@@ -21,12 +21,18 @@ Public Class VokabeltrainerTests
         Return CStr(WB.Select("[" & WB.Columns(0).ColumnName & "] = '" & Wort.Replace("'", "''") & "'")(0)(2))
     End Function
 
-    Private Sub Beantworten(ByVal Trainer As frmVokabeltrainer, ByVal Richtig As Boolean)
+    ''' <summary>Wählt die richtige oder eine falsche Antwort, OK; gibt die Meldung zurück, die dann kommt.</summary>
+    Private Function Beantworten(ByVal Trainer As frmVokabeltrainer, ByVal Richtig As Boolean) As String
         Dim Loesung As String = Richtige_Antwort(Trainer)
         Klicken(Antworten(Trainer).First(Function(r) (Lesen(Function() r.Text) = Loesung) = Richtig))
         Klicken(Trainer.cmdOK)
-        If Not Richtig Then Meldung_Beantworten("OK")
-    End Sub
+        If Richtig Then Return ""
+        Return Meldung_Beantworten("OK")
+    End Function
+
+    Private Function Zaehler(ByVal Trainer As frmVokabeltrainer) As String
+        Return Lesen(Function() Trainer.lblRichtigAnz.Text & " " & Trainer.lblFalschAnz.Text)
+    End Function
 
     Private Function Statistik_Datei(ByVal Name As String) As String()
         Return File.ReadAllLines(HomePfad & Name)
@@ -72,15 +78,13 @@ Public Class VokabeltrainerTests
 
         Klicken(Trainer.cmdOK)
         Assert.Equal(Wort, Lesen(Function() Trainer.lblSuchbegriff.Text))
-        Assert.Equal("0 0", Lesen(Function() Trainer.lblRichtigAnz.Text & " " & Trainer.lblFalschAnz.Text))
+        Assert.Equal("0 0", Zaehler(Trainer))
 
         Beantworten(Trainer, True)
-        Assert.Equal("1 0", Lesen(Function() Trainer.lblRichtigAnz.Text & " " & Trainer.lblFalschAnz.Text))
+        Assert.Equal("1 0", Zaehler(Trainer))
         Dim Loesung As String = Richtige_Antwort(Trainer)
-        Klicken(Antworten(Trainer).First(Function(r) Lesen(Function() r.Text) <> Loesung))
-        Klicken(Trainer.cmdOK)
-        Assert.Equal("Leider falsch, die richtige Antwort ist '" & Loesung & "'.", Meldung_Beantworten("OK"))
-        Assert.Equal("1 1", Lesen(Function() Trainer.lblRichtigAnz.Text & " " & Trainer.lblFalschAnz.Text))
+        Assert.Equal("Leider falsch, die richtige Antwort ist '" & Loesung & "'.", Beantworten(Trainer, False))
+        Assert.Equal("1 1", Zaehler(Trainer))
     End Sub
 
     <Fact>
@@ -164,7 +168,7 @@ Public Class VokabeltrainerTests
 
         Klicken(Statistik.cmdOK)
         Warten(Of frmVokabeltrainer)()
-        Assert.Equal("0 0", Lesen(Function() Trainer.lblRichtigAnz.Text & " " & Trainer.lblFalschAnz.Text))
+        Assert.Equal("0 0", Zaehler(Trainer))
         Klicken(Trainer.mnuBeenden)
         Warten(Of frmHaupt)()
         Assert.Empty(Statistik_Datei("Statistik_SeDe.txt"))
