@@ -139,10 +139,11 @@ Module mdlSuche
     ''' <summary>
     ''' Looks for another row of the same word type whose keywords begin with the first three
     ''' characters of the headword in column 0, then two, then one. IndexAehnWort is handed to
-    ''' Suche_Begriff as its start row and, on success, holds the similar row.
+    ''' Suche_Begriff as the start row of each pass and, on success, holds the similar row.
     ''' </summary>
     Public Sub Suche_Aehnliches_Wort(ByVal IndexWort As Integer, ByRef IndexAehnWort As Integer, ByRef AehnlWortFound As Boolean)
         Dim WortLen As Integer = 3
+        Dim StartIndex As Integer = IndexAehnWort
         Dim SfxWort As String
         Dim found As Boolean
 
@@ -170,6 +171,8 @@ Module mdlSuche
                     Else
                         AehnlWortFound = False
                         WortLen = WortLen - 1
+                        ' The shorter prefix searches again from the row handed in.
+                        IndexAehnWort = StartIndex
                         Exit Do
                     End If
                 Loop

@@ -130,6 +130,22 @@ Public Class VokabeltrainerTests
         Assert.Equal({"$", "1", "0"}, Statistik_Datei("Statistik_DeSe.txt"))
     End Sub
 
+    <Fact>
+    Public Sub Aehnliches_Wort_sucht_kuerzere_Anfaenge_ab_der_uebergebenen_Zeile()
+        Dim Haupt As frmHaupt = Starten_Hauptfenster()
+        Klicken(Haupt.rdbDeSchwe)
+        Dim Zeile As Integer = 0, Gefunden As Boolean
+
+        Ausfuehren(Sub() Suche_Aehnliches_Wort(ViewWB.Find("Stadt, die"), Zeile, Gefunden))
+        Assert.True(Gefunden)
+        Assert.Equal("Straße, die", ViewWB(Zeile)(0))
+
+        ' Der nächste Versuch nach einer doppelten Antwort beginnt hinter dem Treffer.
+        Zeile += 1
+        Ausfuehren(Sub() Suche_Aehnliches_Wort(ViewWB.Find("Stadt, die"), Zeile, Gefunden))
+        Assert.False(Gefunden)
+    End Sub
+
     Private Function Rote_Linie(ByVal Statistik As frmStatistik) As Boolean
         Dim Bereich As Rectangle = Lesen(Function() Statistik.picGrafik.RectangleToScreen(Statistik.picGrafik.ClientRectangle))
         Using Bild As New Bitmap(Bereich.Width, Bereich.Height)
