@@ -187,10 +187,14 @@ Public Class frmVerwalten
       If txtSprache_1.Text <> "" And InStr(grdTabelle(I, 0), txtSprache_1.Text) = 1 Then
         grdTabelle.Select(I)
         ' Setting CurrentRowIndex raises CurrentCellChanged, which overwrites this box with the
-        ' full row value. The typed prefix is therefore put back from StelleCursor and the caret
-        ' moved to its end. Mono's DataGrid raises it even for the row already current, so it is
-        ' set only when the row changes.
-        If grdTabelle.CurrentRowIndex <> I Then grdTabelle.CurrentRowIndex = I
+        ' full row value, and under Mono moves the focus into the grid. The box therefore gets the
+        ' focus back, the typed prefix is put back from StelleCursor and the caret moved to its
+        ' end, so that typing goes on in the box. Mono's DataGrid raises it even for the row
+        ' already current, so it is set only when the row changes.
+        If grdTabelle.CurrentRowIndex <> I Then
+          grdTabelle.CurrentRowIndex = I
+          txtSprache_1.Focus()
+        End If
         txtSprache_1.Text = StelleCursor
         txtSprache_1.SelectionStart = Len(txtSprache_1.Text)
         txtStichw_1.Text = grdTabelle(I, 1)

@@ -21,6 +21,13 @@ Public Class VerwaltenTests
         Return Lesen(Function() Verw.grdTabelle(i, 0) & " | " & Verw.grdTabelle(i, 1) & " | " & Verw.grdTabelle(i, 2))
     End Function
 
+    ''' <summary>Tippt Taste für Taste; eine Taste landet nur im Feld, solange es den Fokus hat.</summary>
+    Private Sub Tippen(ByVal Feld As TextBox, ByVal Text As String)
+        For Each Zeichen As Char In Text
+            Ausfuehren(Sub() If Feld.Focused Then Feld.SelectedText = Zeichen)
+        Next
+    End Sub
+
     Private Function Bloecke(ByVal Datei As String) As String()
         Return File.ReadAllLines(Path.Combine(Ordner, "Source", Datei)).Where(Function(z) z <> "$").ToArray()
     End Function
@@ -79,9 +86,13 @@ Public Class VerwaltenTests
     Public Sub Master_Eingabe_waehlt_Zeile_filtert_Zeichen_und_fuegt_Buchstaben_ein()
         Dim Verw As frmVerwalten = Oeffnen(True)
 
-        Ausfuehren(Sub() Verw.txtSprache_1.Text = "sko")
-        Assert.Equal("sko | skog, skogen, skogar | Wald, der", Felder(Verw))
+        Ausfuehren(Sub() Verw.txtSprache_1.Focus())
+        Tippen(Verw.txtSprache_1, "sk")
+        Assert.Equal("sk | skog, skogen, skogar | Wald, der", Felder(Verw))
         Assert.Equal("skog; -en, -ar", Lesen(Function() Verw.grdTabelle(Verw.grdTabelle.CurrentRowIndex, 0)))
+        Ausfuehren(Sub() Verw.txtSprache_1.SelectAll())
+        Tippen(Verw.txtSprache_1, "sn")
+        Assert.Equal("snabb", Lesen(Function() Verw.grdTabelle(Verw.grdTabelle.CurrentRowIndex, 0)))
 
         Ausfuehren(Sub() Verw.txtStichw_1.Text = "a$b" & Chr(10) & "c$")
         Assert.Equal("abc", Lesen(Function() Verw.txtStichw_1.Text))
@@ -93,7 +104,7 @@ Public Class VerwaltenTests
                    End Sub)
         Klicken(Verw.cmdAE)
         Assert.Equal("Wäld", Lesen(Function() Verw.txtSprache_2.Text))
-        Assert.Equal("sko", Lesen(Function() Verw.txtSprache_1.Text))
+        Assert.Equal("sn", Lesen(Function() Verw.txtSprache_1.Text))
     End Sub
 
     Private Function Invert_Oeffnen() As frmInvert
