@@ -134,15 +134,15 @@ Public Class VokabeltrainerTests
     Public Sub Aehnliches_Wort_sucht_kuerzere_Anfaenge_ab_der_uebergebenen_Zeile()
         Dim Haupt As frmHaupt = Starten_Hauptfenster()
         Klicken(Haupt.rdbDeSchwe)
-        Dim Zeile As Integer = 0, Gefunden As Boolean
+        Dim Stadt As Integer = ViewWB.Find("Stadt, die"), Zeile As Integer = 0, Gefunden As Boolean
 
-        Ausfuehren(Sub() Suche_Aehnliches_Wort(ViewWB.Find("Stadt, die"), Zeile, Gefunden))
+        Ausfuehren(Sub() Suche_Aehnliches_Wort(Stadt, Zeile, Gefunden))
         Assert.True(Gefunden)
         Assert.Equal("Straße, die", ViewWB(Zeile)(0))
 
         ' Der nächste Versuch nach einer doppelten Antwort beginnt hinter dem Treffer.
         Zeile += 1
-        Ausfuehren(Sub() Suche_Aehnliches_Wort(ViewWB.Find("Stadt, die"), Zeile, Gefunden))
+        Ausfuehren(Sub() Suche_Aehnliches_Wort(Stadt, Zeile, Gefunden))
         Assert.False(Gefunden)
     End Sub
 
