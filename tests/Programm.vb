@@ -151,6 +151,8 @@ Module Programm
             If Now > Ende Then Throw New TimeoutException("Das Programm antwortet nicht")
             Thread.Sleep(20)
         Loop
+        ' Ein Fehler im Klick kommt hier an, wie beim Nutzer als Ausnahme.
+        If Ergebnis.IsCompleted Then c.EndInvoke(Ergebnis)
     End Sub
 
     Public Sub Ausfuehren(ByVal Aktion As Action)
