@@ -60,14 +60,15 @@ Public Class frmInvert
 
         i = 0
         ' Removes other rows with the same German word as row i. The i <> j test stops row i from
-        ' removing itself.
+        ' removing itself; after a removal the next row has moved up to j.
         Do While i <= InvWB.Rows.Count - 1 'Löschen von semantisch gleichen Wörtern
             j = 0
             Do While j <= InvWB.Rows.Count - 1
                 If InvWB.Rows(i).Item(0) = InvWB.Rows(j).Item(0) And i <> j Then
                     InvWB.Rows.Remove(InvWB.Rows(j))
+                Else
+                    j = j + 1
                 End If
-                j = j + 1
             Loop
             i = i + 1
         Loop
@@ -198,10 +199,11 @@ Public Class frmInvert
         Dim r, newr As DataRow
         Dim i As Integer
 
-        ' The grid row number is used as the table index, so this relies on the grid showing
-        ' EntfSyncInvWB rows in table order.
+        ' The grid row number is taken in the grid's view, which may be sorted; the empty new row at
+        ' the end holds no entry.
         i = grdInvert.CurrentCell.RowNumber
-        r = EntfSyncInvWB.Rows(i)
+        If i >= EntfSyncInvWB.Rows.Count Then Exit Sub
+        r = ViewTables(i).Row
         newr = EntfDeSe.NewRow
         newr.Item(0) = r.Item(0)
         newr.Item(1) = r.Item(1)
@@ -268,9 +270,9 @@ Public Class frmInvert
         'binden der Tabelle an ihre Viewstelle
         ViewTables = New DataView(Table_1)
         grdInvert.DataSource = ViewTables
-        Dim fs1 As New System.IO.FileStream(Pfad_1, FileMode.Open, FileAccess.Read)
-        Dim sr1 As New StreamReader(fs1)
         Try
+            Dim fs1 As New System.IO.FileStream(Pfad_1, FileMode.Open, FileAccess.Read)
+            Dim sr1 As New StreamReader(fs1)
             Do
                 ' A "$" line starts one entry, and the next three lines are its fields.
                 If sr1.ReadLine = "$" Then
@@ -292,9 +294,9 @@ Public Class frmInvert
         Table_2.Columns.Add("Deutsch")
         Table_2.Columns.Add("Stichwörter")
         Table_2.Columns.Add("Schwedisch")
-        Dim fs2 As New System.IO.FileStream(Pfad_2, FileMode.Open, FileAccess.Read)
-        Dim sr2 As New StreamReader(fs2)
         Try
+            Dim fs2 As New System.IO.FileStream(Pfad_2, FileMode.Open, FileAccess.Read)
+            Dim sr2 As New StreamReader(fs2)
             Do
                 If sr2.ReadLine = "$" Then
                     newr = Table_2.NewRow

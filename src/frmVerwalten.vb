@@ -82,15 +82,15 @@ Public Class frmVerwalten
     Dim i As Integer
     Dim tempCR, NewRow As DataRow
 
-    ' NewRow only holds the selected values and is never added. Rows match on columns 0 and 2
-    ' only, keywords are ignored, and only the first match is removed.
-    NewRow = WB.NewRow
-    NewRow(0) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 0)
-    NewRow(1) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 1)
-    NewRow(2) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 2)
     ' Deletion needs the current row to be selected as well as current, so a bare cell click
-    ' elsewhere does not delete.
-    If grdTabelle.CurrentCell.RowNumber >= 0 And grdTabelle.IsSelected(grdTabelle.CurrentCell.RowNumber) = True Then
+    ' elsewhere does not delete. An empty table has no row to read or select.
+    If grdTabelle.CurrentCell.RowNumber >= 0 And grdTabelle.CurrentCell.RowNumber < ViewWB.Count AndAlso grdTabelle.IsSelected(grdTabelle.CurrentCell.RowNumber) = True Then
+      ' NewRow only holds the selected values and is never added. Rows match on columns 0 and 2
+      ' only, keywords are ignored, and only the first match is removed.
+      NewRow = WB.NewRow
+      NewRow(0) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 0)
+      NewRow(1) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 1)
+      NewRow(2) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 2)
       For i = 0 To WB.Rows.Count - 1
         If NewRow(0) = WB.Rows(i).Item(0) And NewRow(2) = WB.Rows(i).Item(2) Then
           tempCR = WB.Rows(i)

@@ -83,6 +83,20 @@ Public Class VerwaltenTests
     End Sub
 
     <Fact>
+    Public Sub Master_Entfernen_nach_dem_letzten_Eintrag_entfernt_nichts()
+        Vorbereiten()
+        File.WriteAllLines(Path.Combine(Ordner, "Source", "WB_Se_De.wb"), {"$", "tåg; -et, =", "tåg, tåget", "Zug, der"})
+        Dim Verw As frmVerwalten = Oeffnen(True)
+
+        Ausfuehren(Sub() Verw.grdTabelle.CurrentRowIndex = 0)
+        Klicken(Verw.cmdEntfernen)
+        Assert.Equal("0)", Lesen(Function() Verw.lblAnzEintr.Text))
+        Klicken(Verw.cmdEntfernen)
+        Assert.Same(Verw, Warten(Of frmVerwalten)())
+        Assert.Equal("0)", Lesen(Function() Verw.lblAnzEintr.Text))
+    End Sub
+
+    <Fact>
     Public Sub Master_Eingabe_waehlt_Zeile_filtert_Zeichen_und_fuegt_Buchstaben_ein()
         Dim Verw As frmVerwalten = Oeffnen(True)
 
@@ -142,10 +156,35 @@ Public Class VerwaltenTests
 
         Ausfuehren(Sub() Inv.grdInvert.CurrentCell = New DataGridCell(0, 0))
         Klicken(Inv.cmdEntfernen)
+        ' Nach Sortieren per Spaltenkopf nimmt Entfernen die gezeigte Zeile, auf der leeren neuen
+        ' Zeile nichts.
+        Ausfuehren(Sub()
+                       Inv.ViewTables.Sort = "Deutsch DESC"
+                       Inv.grdInvert.CurrentCell = New DataGridCell(0, 0)
+                   End Sub)
+        Dim Gezeigt As String() = Lesen(Function() New String() {Inv.grdInvert(0, 0), Inv.grdInvert(0, 1), Inv.grdInvert(0, 2)})
+        Klicken(Inv.cmdEntfernen)
+        Ausfuehren(Sub() Inv.grdInvert.CurrentCell = New DataGridCell(Inv.ViewTables.Count, 0))
+        Klicken(Inv.cmdEntfernen)
         Klicken(Inv.cmdSpeichern)
-        Assert.Equal(DeSe.Take(6), Bloecke("WB_EntfDeSe.wb"))
-        Assert.Equal(DeSe.Skip(6), Bloecke("WB_New_De_Se.wb"))
+        Dim Rest As List(Of String) = DeSe.Skip(6).ToList()
+        Rest.RemoveRange(Rest.IndexOf(Gezeigt(0)), 3)
+        Assert.Equal(DeSe.Take(6).Concat(Gezeigt), Bloecke("WB_EntfDeSe.wb"))
+        Assert.Equal(Rest, Bloecke("WB_New_De_Se.wb"))
         Assert.Equal(DeSe, Bloecke("WB_De_Se.wb"))
+    End Sub
+
+    <Fact>
+    Public Sub Master_Invertieren_behaelt_ein_Wort_einmal_und_meldet_fehlende_Liste()
+        Vorbereiten()
+        File.WriteAllLines(Path.Combine(Ordner, "Source", "WB_Se_De.wb"), {"$", "tåg; -et, =", "tåg", "Zug, der", "$", "tåget", "tåget", "Zug, der", "$", "tågen", "tågen", "Zug, der"})
+        File.Delete(Path.Combine(Ordner, "Source", "WB_De_Se.wb"))
+        Dim Inv As frmInvert = Invert_Oeffnen()
+
+        Klicken(Inv.cmdInvert)
+        Assert.Equal({"Zug, der", "Zug, der", "tåg; -et, ="}, Bloecke("WB_Inv_De_Se.wb"))
+        Klicken(Inv.cmdSync)
+        Assert.Equal("Fehler beim Einlesen der zweiten Tabelle.", Meldung_Beantworten("OK"))
     End Sub
 
     <Fact>
