@@ -45,11 +45,11 @@ Public Class frmStatistik
         Dim yGes0, yGes1, yGes2 As Single
 
 
-        ' Forces a repaint first so that lines from an earlier call are erased.
-        picGrafik.Refresh()
-        ' Drawing made through CreateGraphics is not kept and is lost on the next repaint, which
-        ' is why OnPaint calls this method again.
-        PrtForm = picGrafik.CreateGraphics()
+        ' Drawn into the picture box's image, which it shows again on every repaint of its own;
+        ' clearing it erases lines from an earlier call.
+        If IsNothing(picGrafik.Image) Then picGrafik.Image = New Bitmap(picGrafik.Width, picGrafik.Height)
+        PrtForm = Graphics.FromImage(picGrafik.Image)
+        PrtForm.Clear(picGrafik.BackColor)
 
         ' Maps the picture box onto a 150 x 100 unit grid, so the coordinates below do not depend
         ' on control size; 312 x 208 pixels gives 2.08 pixels per unit both ways.
@@ -130,6 +130,8 @@ Public Class frmStatistik
                 Next i
             End If
         End If
+        PrtForm.Dispose()
+        picGrafik.Refresh()
 
     End Sub
 

@@ -287,7 +287,9 @@ Public Class frmVokabeltrainer
         Next
 
         ' Draws again until the index is not yet in IndexAlt, so a word is not asked twice in the
-        ' same form session.
+        ' same form session until every word has been asked; then a new round begins.
+        If IsNothing(IndexAlt) = False AndAlso UBound(IndexAlt) + 1 >= WordCounter Then IndexAlt = Nothing
+
         Do While True
 
             TrefferIndexAlt = False
@@ -345,8 +347,8 @@ Public Class frmVokabeltrainer
 
         Antworten(RichtigeAntwortPos) = ViewWB(Index)(2)
 
-        ' Two wrong answers come from random other entries. Each goes into a still empty slot,
-        ' with "" marking a free slot.
+        ' Two wrong answers come from random other entries whose translation is not yet a choice.
+        ' Each goes into a still empty slot, with "" marking a free slot.
         For Zaehler = 0 To 1
 
             Do While True
@@ -355,7 +357,7 @@ Public Class frmVokabeltrainer
 
                 ZufallsAntwortPos1 = CInt(Int((WordCounter - 1 + 1) * Rnd() + 1)) - 1
 
-                If ZufallsAntwortPos1 <> Index Then Exit Do
+                If ZufallsAntwortPos1 <> Index And Array.IndexOf(Antworten, ViewWB(ZufallsAntwortPos1)(2)) < 0 Then Exit Do
 
             Loop
 
@@ -393,7 +395,7 @@ Public Class frmVokabeltrainer
 
                         ZufallsAntwortPos1 = CInt(Int((WordCounter - 1 + 1) * Rnd() + 1)) - 1
 
-                        If ZufallsAntwortPos1 <> Index Then Exit Do
+                        If ZufallsAntwortPos1 <> Index And Array.IndexOf(Antworten, ViewWB(ZufallsAntwortPos1)(2)) < 0 Then Exit Do
 
                     Loop
 

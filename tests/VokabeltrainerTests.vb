@@ -88,16 +88,18 @@ Public Class VokabeltrainerTests
     End Sub
 
     <Fact>
-    Public Sub Trainer_fragt_kein_Wort_zweimal()
+    Public Sub Trainer_fragt_kein_Wort_zweimal_bis_alle_gefragt_sind()
         Dim Trainer As frmVokabeltrainer = Trainer_Oeffnen(Starten_Hauptfenster())
         Dim Gefragt As New List(Of String)
 
-        For i As Integer = 1 To 30
+        For i As Integer = 1 To 39
             Gefragt.Add(Lesen(Function() Trainer.lblSuchbegriff.Text))
             Beantworten(Trainer, True)
         Next
 
-        Assert.Equal(30, Gefragt.Distinct().Count())
+        Assert.Equal(39, Gefragt.Distinct().Count())
+        Assert.Equal("39 0", Zaehler(Trainer))
+        Assert.Contains(Lesen(Function() Trainer.lblSuchbegriff.Text), Gefragt)
     End Sub
 
     <Fact>
@@ -172,6 +174,9 @@ Public Class VokabeltrainerTests
         Klicken(Trainer.mnuStatistik)
         Dim Statistik As frmStatistik = Warten(Of frmStatistik)()
         Assert.Equal(3, UBound(mdlDatenInOut.Statistik) + 1)
+        Assert.True(Rote_Linie(Statistik))
+        ' Zeichnet das Bildfeld allein sich neu, bleibt die Linie.
+        Ausfuehren(Sub() Statistik.picGrafik.Refresh())
         Assert.True(Rote_Linie(Statistik))
 
         Klicken(Statistik.cmdLoeschen)
