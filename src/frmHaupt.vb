@@ -194,7 +194,7 @@ Private Sub cmdSuche_Click(ByVal sender As System.Object, ByVal e As System.Even
 
             Else
 
-                cmdSuche.Text = "Suche"
+                cmdSuche.Text = "Suchen"
                 lblSprache_1.Text = "kein Ergebnis"
                 lblSprache_2.Text = "kein Ergebnis"
 
