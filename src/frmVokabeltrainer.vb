@@ -270,14 +270,14 @@ Public Class frmVokabeltrainer
 
         Dim Zaehler As Integer
         Dim Treffer As Boolean
-        Dim Fall_A As Boolean
+        Dim AehnlWortFound As Boolean
         Dim ii As Integer
         Dim ZufallsAntwortPos1 As Integer
         Dim ZufallsAntwortPos2 As Integer
         Dim RichtigeAntwortPos As Integer
         Dim TrefferIndexAlt As Boolean = False
 
-        Fall_A = False
+        AehnlWortFound = False
         Treffer = False
 
         For Zaehler = 0 To 4
@@ -375,8 +375,8 @@ Public Class frmVokabeltrainer
 
         Next
 
-        ' Two more wrong answers come from Suche_Aehnliches_Wort. If Fall_A stays False, a random
-        ' other entry is used instead.
+        ' Two more wrong answers come from Suche_Aehnliches_Wort. If AehnlWortFound stays False, a
+        ' random other entry is used instead.
         For Zaehler = 0 To 1
 
             ZufallsAntwortPos1 = 0
@@ -385,9 +385,9 @@ Public Class frmVokabeltrainer
 
                 Treffer = False
 
-                Call Suche_Aehnliches_Wort(Index, ZufallsAntwortPos1, Fall_A)
+                Call Suche_Aehnliches_Wort(Index, ZufallsAntwortPos1, AehnlWortFound)
 
-                If Fall_A = False Then
+                If AehnlWortFound = False Then
 
                     Do While True
 
