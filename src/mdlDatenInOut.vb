@@ -118,10 +118,9 @@ Module mdlDatenInOut
     Public Sub Read_WB(ByRef Sprache As String)
 
         WB.Clear()   ' Alle Daten aus WB entfernen
-        ' WB is replaced by a new table, so ViewWB has to be rebuilt on it; a view on the old
+        ' WB is replaced by a new table, so ViewWB has to be rebuilt on it below; a view on the old
         ' table would keep showing the old rows.
         WB = New DataTable("WB")
-        ViewWB = New DataView(WB)
 
         If Sprache = "Se_De" Then
             WB.Columns.Add("Schwedisch") ' Für das schwedisch-deutsche Wörterbuch wird eine Spalte "Schwedisch" eingerichtet
@@ -178,9 +177,9 @@ Module mdlDatenInOut
 
     Public Sub Write_WB(ByRef Sprache As String)
 
-        Dim InFilNam As String = "Source\WB_" + Sprache + ".wb"
+        Dim OutFilNam As String = "Source\WB_" + Sprache + ".wb"
         Dim Index As Integer
-        Dim strm As New IO.FileStream(InFilNam, IO.FileMode.Create, IO.FileAccess.Write)
+        Dim strm As New IO.FileStream(OutFilNam, IO.FileMode.Create, IO.FileAccess.Write)
         Dim writer As New IO.StreamWriter(strm)
 
         ' Same layout that Read_WB expects: "$" and then three lines. TrimEnd turns "Haus  " into
@@ -242,15 +241,15 @@ Module mdlDatenInOut
     '***********************************************************************************
 
     Public Sub Write_Statistik()
-        Dim InFilNam As String
+        Dim OutFilNam As String
         If Optionen.Woerterb = "Se_De" Then
-            InFilNam = HomePfad + "Statistik_SeDe.txt"
+            OutFilNam = HomePfad + "Statistik_SeDe.txt"
         Else
-            InFilNam = HomePfad + "Statistik_DeSe.txt"
+            OutFilNam = HomePfad + "Statistik_DeSe.txt"
         End If
 
         ' The whole file is rewritten from Statistik each time.
-        Dim strm As New IO.FileStream(InFilNam, IO.FileMode.Create, IO.FileAccess.Write)
+        Dim strm As New IO.FileStream(OutFilNam, IO.FileMode.Create, IO.FileAccess.Write)
         Dim writer As New IO.StreamWriter(strm)
         Dim Index As Integer
 
