@@ -42,7 +42,7 @@ Public Class frmStatistik
         Dim FontArt2 As New Drawing.Font("Microsoft Sans Serif", 4)
         Dim FillArt As New Drawing.SolidBrush(Color.Gray)
         Dim PrtForm As Drawing.Graphics
-        Dim yGes0, yGes1, yGes2 As Single
+        Dim yGes0, xAbstand, yGes2 As Single
 
 
         ' Drawn into the picture box's image, which it shows again on every repaint of its own;
@@ -119,14 +119,14 @@ Public Class frmStatistik
             ' A line needs at least two tests, so a single entry shows only the totals.
             If UBound(mdlDatenInOut.Statistik) > 0 Then
                 ' Platz für x Testwerte -- zwischen 18 und 140 -> 122 / UBound(Statistik)
-                yGes1 = (140 - xScale) / UBound(mdlDatenInOut.Statistik)
+                xAbstand = (140 - xScale) / UBound(mdlDatenInOut.Statistik)
                 ' Tests are spread evenly from 18 to 140; five entries give a step of 30.5 units.
                 For i = 1 To UBound(mdlDatenInOut.Statistik)
                     ' 60 units are 100 %, subtracted from 90 because y grows downwards; 3 of 4
                     ' right is drawn at y 45, the 75 % tick.
                     yGes0 = 60 * mdlDatenInOut.Statistik(i - 1).AnzRichtige / (mdlDatenInOut.Statistik(i - 1).AnzRichtige + mdlDatenInOut.Statistik(i - 1).AnzFalsche)
                     yGes2 = 60 * mdlDatenInOut.Statistik(i).AnzRichtige / (mdlDatenInOut.Statistik(i).AnzRichtige + mdlDatenInOut.Statistik(i).AnzFalsche)
-                    PrtForm.DrawLine(AktuellLineArt, xScale + (i - 1) * yGes1, 90 - yGes0, xScale + i * yGes1, 90 - yGes2)
+                    PrtForm.DrawLine(AktuellLineArt, xScale + (i - 1) * xAbstand, 90 - yGes0, xScale + i * xAbstand, 90 - yGes2)
                 Next i
             End If
         End If
