@@ -36,7 +36,7 @@ Public Class frmVerwalten
       txtStichw_1.TabStop = False
     End If
     ' The grid shows ViewWB while adds and removes go to WB.
-    grdTabelle.DataSource() = ViewWB
+    grdTabelle.DataSource = ViewWB
     lblAnzEintr.Text = WordCounter & ")"
   End Sub
 
@@ -53,9 +53,7 @@ Public Class frmVerwalten
       txtSprache_1.Focus()
       Exit Sub
     Else
-      Dim DgC1 As DataGridCell
-      DgC1 = grdTabelle.CurrentCell
-      If DgC1.RowNumber >= 0 Then
+      If grdTabelle.CurrentCell.RowNumber >= 0 Then
         ' Only an entry identical to the currently selected row is rejected. The same entry
         ' elsewhere in the table is still added.
         If grdTabelle(grdTabelle.CurrentCell.RowNumber, 0) = txtSprache_1.Text And grdTabelle(grdTabelle.CurrentCell.RowNumber, 1) = txtStichw_1.Text And grdTabelle(grdTabelle.CurrentCell.RowNumber, 2) = txtSprache_2.Text Then
@@ -80,7 +78,7 @@ Public Class frmVerwalten
   End Sub
   Private Sub cmdEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntfernen.Click
     Dim i As Integer
-    Dim tempCR, NewRow As DataRow
+    Dim NewRow As DataRow
 
     ' Deletion needs the current row to be selected as well as current, so a bare cell click
     ' elsewhere does not delete. An empty table has no row to read or select.
@@ -93,8 +91,7 @@ Public Class frmVerwalten
       NewRow(2) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 2)
       For i = 0 To WB.Rows.Count - 1
         If NewRow(0) = WB.Rows(i).Item(0) And NewRow(2) = WB.Rows(i).Item(2) Then
-          tempCR = WB.Rows(i)
-          WB.Rows.Remove(tempCR)
+          WB.Rows.Remove(WB.Rows(i))
           txtSprache_1.Text = ""
           txtStichw_1.Text = ""
           txtSprache_2.Text = ""
@@ -304,8 +301,8 @@ Public Class frmVerwalten
   Private Sub cmdInvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInvert.Click
     ' The reversed dictionary opens only from Se_De.
     If Optionen.Woerterb = "Se_De" Then
-      Dim x As New frmInvert
-      x.ShowDialog()
+      Dim Form As New frmInvert
+      Form.ShowDialog()
     End If
   End Sub
 
