@@ -28,7 +28,7 @@ Public Class frmInvert
     ''' exists.
     ''' </summary>
     Private Sub frmInvert_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        cmdEntfernen.Enabled = True
+        cmdInvert.Enabled = True
         cmdSync.Enabled = False
         cmdSyncEntf.Enabled = False
         cmdEntfernen.Enabled = False
@@ -140,16 +140,16 @@ Public Class frmInvert
         ViewTables = New DataView(EntfSyncInvWB)
         grdInvert.DataSource = ViewTables
 
-        Dim WB_EntfSync_Inv_Pfad As String
+        Dim WB_EntfDeSe_Pfad As String
 
-        WB_EntfSync_Inv_Pfad = "Source\WB_EntfDeSe.wb"
+        WB_EntfDeSe_Pfad = "Source\WB_EntfDeSe.wb"
         EntfDeSe.Columns.Add("Deutsch")
         EntfDeSe.Columns.Add("Stichwörter")
         EntfDeSe.Columns.Add("Schwedisch")
         ' A missing removal file is not an error. EntfDeSe then stays empty and nothing is removed
         ' below.
         Try
-            Dim fs1 As New System.IO.FileStream(WB_EntfSync_Inv_Pfad, FileMode.Open, FileAccess.Read)
+            Dim fs1 As New System.IO.FileStream(WB_EntfDeSe_Pfad, FileMode.Open, FileAccess.Read)
             Dim sr1 As New StreamReader(fs1)
             Do
                 If sr1.ReadLine = "$" Then
@@ -171,8 +171,7 @@ Public Class frmInvert
             j = 0
             Do
                 If EntfDeSe.Rows(i).Item(0) = EntfSyncInvWB.Rows(j).Item(0) Then
-                    r = EntfSyncInvWB.Rows(j)
-                    EntfSyncInvWB.Rows.Remove(r)
+                    EntfSyncInvWB.Rows.Remove(EntfSyncInvWB.Rows(j))
                     Exit Do
                 End If
                 j = j + 1
@@ -325,7 +324,7 @@ Public Class frmInvert
             newr.Item(1) = Table_2.Rows(i).Item(1)
             newr.Item(2) = Table_2.Rows(i).Item(2)
             For j = 0 To Table_1.Rows.Count - 1
-                If newr(0) = SyncInvWB.Rows(j).Item(0) Then
+                If newr(0) = Table_1.Rows(j).Item(0) Then
                     flagfound = True
                     'wenn der Eintrag in der 1. Tabelle gefunden wurde, soll der Eintrag gleich der 2. Tabelle werden. (sollte keine neue Datenstruktur benötigen)
                     Table_1.Rows(j).Item(0) = newr(0)
