@@ -135,11 +135,4 @@ Public Class frmStatistik
 
     End Sub
 
-    ''' <summary>
-    ''' MyBase.OnPaint is not called, so Paint handlers on the form are not raised.
-    ''' </summary>
-    Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Call Zeichnen_Statistik()
-    End Sub
-
 End Class
