@@ -89,6 +89,9 @@ Public Class frmVerwalten
       NewRow(0) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 0)
       NewRow(1) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 1)
       NewRow(2) = grdTabelle(grdTabelle.CurrentCell.RowNumber, 2)
+      ' Mono's DataGrid keeps its current row on the index of a removed last row and reads past
+      ' the end of the list on its next move, so the current row is moved back first.
+      If grdTabelle.CurrentRowIndex = ViewWB.Count - 1 And ViewWB.Count > 1 Then grdTabelle.CurrentRowIndex = ViewWB.Count - 2
       For i = 0 To WB.Rows.Count - 1
         If NewRow(0) = WB.Rows(i).Item(0) And NewRow(2) = WB.Rows(i).Item(2) Then
           WB.Rows.Remove(WB.Rows(i))

@@ -68,11 +68,20 @@ Public Class VerwaltenTests
         Assert.Equal("39)", Lesen(Function() Verw.lblAnzEintr.Text))
         Assert.Equal(39, Lesen(Function() Verw.BindingContext(Verw.grdTabelle.DataSource).Count))
 
+        ' Nach Entfernen der letzten Zeile wählt die Eingabe wieder die erste passende Zeile.
+        Ausfuehren(Sub() Verw.grdTabelle.CurrentRowIndex = 38)
+        Dim Letzte As String = Zeile(Verw, 38)
+        Klicken(Verw.cmdEntfernen)
+        Assert.Equal("38)", Lesen(Function() Verw.lblAnzEintr.Text))
+        Tippen(Verw.txtSprache_1, "s")
+        Assert.Equal("s | skog, skogen, skogar | Wald, der", Felder(Verw))
+
         Klicken(Verw.cmdOK)
         Dim Datei As String() = Bloecke("WB_Se_De.wb")
-        Assert.Equal(39 * 3, Datei.Length)
+        Assert.Equal(38 * 3, Datei.Length)
         Assert.Contains("Zug, der", Datei)
         Assert.DoesNotContain(Entfernt.Split("|"c)(0).Trim(), Datei)
+        Assert.DoesNotContain(Letzte.Split("|"c)(0).Trim(), Datei)
 
         Klicken(Warten(Of frmHaupt)().mnuBeenden)
         Assert.True(Beendet())
