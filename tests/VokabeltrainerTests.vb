@@ -148,20 +148,29 @@ Public Class VokabeltrainerTests
         Assert.False(Gefunden)
     End Sub
 
-    Private Function Rote_Linie(ByVal Statistik As frmStatistik) As Boolean
+    ''' <summary>
+    ''' Ob das Bildfeld auf dem Bildschirm eine rote Linie zeigt. X zeichnet ein eben geöffnetes Fenster
+    ''' erst etwas später, daher wird bis zu fünf Sekunden gelesen, bis das Erwartete erscheint.
+    ''' </summary>
+    Private Function Rote_Linie(ByVal Statistik As frmStatistik, ByVal Erwartet As Boolean) As Boolean
         Dim Bereich As Rectangle = Lesen(Function() Statistik.picGrafik.RectangleToScreen(Statistik.picGrafik.ClientRectangle))
-        Using Bild As New Bitmap(Bereich.Width, Bereich.Height)
-            Using g As Graphics = Graphics.FromImage(Bild)
-                g.CopyFromScreen(Bereich.Location, Point.Empty, Bereich.Size)
-            End Using
-            For x As Integer = 0 To Bild.Width - 1
-                For y As Integer = 0 To Bild.Height - 1
-                    Dim c As Color = Bild.GetPixel(x, y)
-                    If c.R > 200 And c.G < 80 And c.B < 80 Then Return True
+        Dim Ende As Date = Now.AddSeconds(5)
+        Do
+            Rote_Linie = False
+            Using Bild As New Bitmap(Bereich.Width, Bereich.Height)
+                Using g As Graphics = Graphics.FromImage(Bild)
+                    g.CopyFromScreen(Bereich.Location, Point.Empty, Bereich.Size)
+                End Using
+                For x As Integer = 0 To Bild.Width - 1
+                    For y As Integer = 0 To Bild.Height - 1
+                        Dim c As Color = Bild.GetPixel(x, y)
+                        If c.R > 200 And c.G < 80 And c.B < 80 Then Rote_Linie = True
+                    Next
                 Next
-            Next
-        End Using
-        Return False
+            End Using
+            If Rote_Linie = Erwartet Or Now > Ende Then Exit Function
+            Threading.Thread.Sleep(100)
+        Loop
     End Function
 
     <Fact>
@@ -174,10 +183,10 @@ Public Class VokabeltrainerTests
         Klicken(Trainer.mnuStatistik)
         Dim Statistik As frmStatistik = Warten(Of frmStatistik)()
         Assert.Equal(3, UBound(mdlDatenInOut.Statistik) + 1)
-        Assert.True(Rote_Linie(Statistik))
+        Assert.True(Rote_Linie(Statistik, True))
         ' Zeichnet das Bildfeld allein sich neu, bleibt die Linie.
         Ausfuehren(Sub() Statistik.picGrafik.Refresh())
-        Assert.True(Rote_Linie(Statistik))
+        Assert.True(Rote_Linie(Statistik, True))
 
         Klicken(Statistik.cmdLoeschen)
         Meldung_Beantworten("No")
@@ -185,7 +194,7 @@ Public Class VokabeltrainerTests
         Klicken(Statistik.cmdLoeschen)
         Meldung_Beantworten("Yes")
         Assert.Null(mdlDatenInOut.Statistik)
-        Assert.False(Rote_Linie(Statistik))
+        Assert.False(Rote_Linie(Statistik, False))
 
         Klicken(Statistik.cmdOK)
         Warten(Of frmVokabeltrainer)()
